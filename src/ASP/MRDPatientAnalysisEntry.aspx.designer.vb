@@ -165,18 +165,18 @@ Namespace ASP
             parameterContainer.Controls(3).RenderControl(writer)
             writer.Write(vbCrLf & "    <script type=""text/javascript"" src=""../jqueryui/js/date.js""></script>" & vbCrLf & "    ")
             parameterContainer.Controls(4).RenderControl(writer)
-            Me.WriteUTF8ResourceString(writer, 0, 443, True)
+            Me.WriteUTF8ResourceString(writer, 642, 5, True)
             parameterContainer.Controls(5).RenderControl(writer)
             parameterContainer.Controls(6).RenderControl(writer)
             parameterContainer.Controls(7).RenderControl(writer)
             writer.Write(vbCrLf & "    <script src=""../jqueryui/js/Clock_Plug_in.min.js"" type=""text/javascript""></script>" & vbCrLf & "    ")
             parameterContainer.Controls(8).RenderControl(writer)
             parameterContainer.Controls(9).RenderControl(writer)
-            Me.WriteUTF8ResourceString(writer, 443, 697, True)
+            Me.WriteUTF8ResourceString(writer, 1113, 110, True)
             writer.Write(System.DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
             writer.Write("');" & vbCrLf & "            $('#txtTDate').val('")
             writer.Write(System.DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
-            Me.WriteUTF8ResourceString(writer, 1140, 7573, True)
+            Me.WriteUTF8ResourceString(writer, 1453, 746, True)
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -345,7 +345,7 @@ Namespace ASP
             Dim doctorList As DropDownList
             Dim searchButton As Button
             Dim parser As IParserAccessor = container
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8713, 458, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3358, 351, True))
             fromDateLabel = BuildSpan3()
             parser.AddParsedSubObject(fromDateLabel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                        </td>" & vbCrLf & "                                                        <td style=""width: 10%;"">" & vbCrLf & "                                                            "))
@@ -357,16 +357,16 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                        </td>" & vbCrLf & "                                                        <td style=""width: 10%;"">" & vbCrLf & "                                                            "))
             toDate = BuildTxtTDate()
             parser.AddParsedSubObject(toDate)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9171, 495, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4859, 169, True))
             doctorLabel = BuildSpan5()
             parser.AddParsedSubObject(doctorLabel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                                    </td>" & vbCrLf & "                                                                    <td style=""width: 1%;"">" & vbCrLf & "                                                                        "))
             doctorList = BuildDdlSearch()
             parser.AddParsedSubObject(doctorList)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9666, 373, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(5647, 156, True))
             searchButton = BuildBtnSearch()
             parser.AddParsedSubObject(searchButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(10039, 502, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6058, 217, True))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -376,8 +376,8 @@ Namespace ASP
             panel.TemplateControl = Me
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf BuildFilterTemplate))
             panel.ID = "UpdatePanel2"
-            Dim accessor As IAttributeAccessor = panel
-            accessor.SetAttribute("style", "margin-top: 4px;")
+            Dim accessor As IAttributeAccessor = TryCast(CObj(panel), IAttributeAccessor)
+            If accessor IsNot Nothing Then accessor.SetAttribute("style", "margin-top: 4px;")
             Return panel
         End Function
 
@@ -1079,13 +1079,13 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
             mode = BuildHidMode()
             parser.AddParsedSubObject(mode)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(10541, 678, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3161, 84, True))
             filterPanel = BuildUpdatePanel2()
             parser.AddParsedSubObject(filterPanel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(11219, 499, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6328, 112, True))
             grid = BuildGrdCharout()
             parser.AddParsedSubObject(grid)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(11718, 709, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15216, 21, True))
             saveButton = BuildBtSave()
             parser.AddParsedSubObject(saveButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
@@ -1100,8 +1100,8 @@ Namespace ASP
             UpdatePanel1 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf BuildMainTemplate))
             panel.ID = "UpdatePanel1"
-            Dim accessor As IAttributeAccessor = panel
-            accessor.SetAttribute("style", "width: 100%; box-sizing:border-box;")
+            Dim accessor As IAttributeAccessor = TryCast(CObj(panel), IAttributeAccessor)
+            If accessor IsNot Nothing Then accessor.SetAttribute("style", "width: 100%; box-sizing:border-box;")
             Return panel
         End Function
 
@@ -1124,7 +1124,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        <div class=""TitleDisplay"">" & vbCrLf & "            Chart Out List For Analysis" & vbCrLf & "        "))
             helpdeskLabel = BuildLblHelpdesk()
             parser.AddParsedSubObject(helpdeskLabel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12427, 374, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2882, 21, True))
             mainPanel = BuildUpdatePanel1()
             parser.AddParsedSubObject(mainPanel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
