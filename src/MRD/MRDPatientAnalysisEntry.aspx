@@ -16,6 +16,9 @@
     <script src="../jqueryui/js/Clock_Plug_in.min.js" type="text/javascript"></script>
     <link href="../jqueryui/css/listbox.css" rel="stylesheet" />
     <link href="../CSS/jquery.datetimepicker.css" rel="stylesheet" type="text/css" />
+    <script src="../jqueryui/js/jquery.min.js" type="text/javascript"></script>
+    <script src="../jqueryui/js/jquery-ui.min.js" type="text/javascript"></script>
+    <script src="../jqueryui/js/jquery.datetimepicker.full.min.js" type="text/javascript"></script>
 
     <script type="text/javascript">
         $(document).ready(function () {
@@ -33,7 +36,63 @@
                 changeYear: true,
                 yearRange: '1900:2100'
             });
+            $(window).resize(scrolltbl);
         });
+
+        // The grid's rows are replaced by each postback, so these handlers are attached to the document.
+        $(document).on('click', '#grdCharout img.track', function () {
+            $(this).closest('tr').find('[name$=txtReport], [name$=hidReport], [name$=txtConsulted], [name$=hidConsult]').val('');
+        });
+        $(document).on('click', '#CloseButton', function () {
+            window.close();
+        });
+
+        function NumbersOnly(e) {
+            var key = e.which || e.keyCode;
+            return key >= 48 && key <= 57;
+        }
+
+        // kind: Info, Warning or Error.
+        function ShowError(kind, text) {
+            $(function () {
+                $('<div class="message"></div>').text(text).dialog({
+                    title: kind,
+                    modal: true,
+                    buttons: { OK: function () { $(this).dialog('destroy').remove(); } }
+                });
+            });
+        }
+
+        // Keeps the grid within the window: it scrolls in a box of its own, its header in view.
+        function scrolltbl() {
+            $(function () {
+                var grid = $('#grdCharout');
+                if (!grid.length) return;
+                if (!grid.parent().hasClass('gridScroll')) grid.wrap('<div class="gridScroll" style="overflow-y: auto;"></div>');
+                var box = grid.parent();
+                box.css('max-height', Math.max(150, $(window).height() - box.offset().top - 60) + 'px');
+                grid.find('thead th').css({ position: 'sticky', top: 0, background: '#fff' });
+            });
+        }
+
+        // Date pickers on From and To; a date-and-time picker on each row's Reported and Consulted
+        // boxes, which also writes the time into the row's hidden field that the server reads on Save.
+        function Getdate() {
+            $(function () {
+                $('#txtFDate, #txtTDate').datepicker({ dateFormat: 'dd/mm/yy', changeMonth: true, changeYear: true, yearRange: '1900:2100' });
+                $('#grdCharout tbody tr').each(function () {
+                    timePicker($(this).find('[name$=txtReport]'), $(this).find('[name$=hidReport]'));
+                    timePicker($(this).find('[name$=txtConsulted]'), $(this).find('[name$=hidConsult]'));
+                });
+            });
+        }
+
+        function timePicker(box, hidden) {
+            box.datetimepicker({
+                format: 'd/m/Y h:i:s A',
+                onChangeDateTime: function (time, input) { hidden.val(input.val()); }
+            });
+        }
 
     </script>
 
