@@ -11,19 +11,9 @@ Imports Xunit
 ''' The rules that the page's jobs rest on: the chart-out list and the saving of times.
 ''' </summary>
 Public Class ChartmovementBLLTests
-    Implements IDisposable
+    Inherits OwnRowsTest
 
     Private ReadOnly bll As New ChartmovementBLL
-    Private Shared ReadOnly Day As New Date(2001, 3, 10)
-
-    Public Sub New()
-        TestData.Reset()
-        TestData.AddPeople()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        TestData.Reset()
-    End Sub
 
     Private Function Listed(ByVal fromDate As Date, ByVal toDate As Date, ByVal doctorCode As String) As String()
         Return bll.GetPatientCharout(fromDate, toDate, doctorCode).Rows.Cast(Of DataRow)() _

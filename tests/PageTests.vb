@@ -11,19 +11,9 @@ Imports Xunit
 ''' The page's jobs, through the page as the host serves it (start.sh must be running).
 ''' </summary>
 Public Class PageTests
-    Implements IDisposable
+    Inherits OwnRowsTest
 
     Private ReadOnly page As New PageClient
-    Private Shared ReadOnly Day As New Date(2001, 3, 10)
-
-    Public Sub New()
-        TestData.Reset()
-        TestData.AddPeople()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        TestData.Reset()
-    End Sub
 
     Private Shared Function Stored(ByVal column As String, ByVal ptNo As String) As Object
         Return TestData.Scalar("SELECT " & column & " FROM chart_out WHERE pt_no = @p0", ptNo)

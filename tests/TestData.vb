@@ -44,3 +44,20 @@ Public Module TestData
     End Sub
 
 End Module
+
+''' <summary>A test class whose tests each run on the tests' own rows, made anew and removed after.</summary>
+Public MustInherit Class OwnRowsTest
+    Implements IDisposable
+
+    Protected Shared ReadOnly Day As New Date(2001, 3, 10)
+
+    Public Sub New()
+        TestData.Reset()
+        TestData.AddPeople()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        TestData.Reset()
+    End Sub
+
+End Class
