@@ -5,7 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 ./start.sh
 dotnet build tests/Tests.vbproj -nologo -v:q
-runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+runner=$(dotnet nuget locals global-packages -l | sed "s/^global-packages: //")xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 status=0
 MONO_IOMAP=all mono "$runner" tests/bin/Tests.dll -appdomains required | tee .run/tests.log || status=$?
 ./start.sh stop
