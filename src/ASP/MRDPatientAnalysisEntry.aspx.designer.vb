@@ -172,11 +172,11 @@ Namespace ASP
             writer.Write(vbCrLf & "    <script src=""../jqueryui/js/Clock_Plug_in.min.js"" type=""text/javascript""></script>" & vbCrLf & "    ")
             parameterContainer.Controls(8).RenderControl(writer)
             parameterContainer.Controls(9).RenderControl(writer)
-            Me.WriteUTF8ResourceString(writer, 1113, 373, True)
+            Me.WriteUTF8ResourceString(writer, 1113, 551, True)
             writer.Write(System.DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
             writer.Write("');" & vbCrLf & "            $('#txtTDate').val('")
             writer.Write(System.DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
-            Me.WriteUTF8ResourceString(writer, 1716, 3313, True)
+            Me.WriteUTF8ResourceString(writer, 1894, 3313, True)
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -345,7 +345,7 @@ Namespace ASP
             Dim doctorList As DropDownList
             Dim searchButton As Button
             Dim parser As IParserAccessor = container
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6188, 351, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6366, 351, True))
             fromDateLabel = BuildSpan3()
             parser.AddParsedSubObject(fromDateLabel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                        </td>" & vbCrLf & "                                                        <td style=""width: 10%;"">" & vbCrLf & "                                                            "))
@@ -357,16 +357,16 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                        </td>" & vbCrLf & "                                                        <td style=""width: 10%;"">" & vbCrLf & "                                                            "))
             toDate = BuildTxtTDate()
             parser.AddParsedSubObject(toDate)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(7689, 169, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(7867, 169, True))
             doctorLabel = BuildSpan5()
             parser.AddParsedSubObject(doctorLabel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                                    </td>" & vbCrLf & "                                                                    <td style=""width: 1%;"">" & vbCrLf & "                                                                        "))
             doctorList = BuildDdlSearch()
             parser.AddParsedSubObject(doctorList)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8477, 156, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8655, 156, True))
             searchButton = BuildBtnSearch()
             parser.AddParsedSubObject(searchButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8888, 217, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9066, 217, True))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -1079,13 +1079,13 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
             mode = BuildHidMode()
             parser.AddParsedSubObject(mode)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(5991, 84, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6169, 84, True))
             filterPanel = BuildUpdatePanel2()
             parser.AddParsedSubObject(filterPanel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9158, 112, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9336, 112, True))
             grid = BuildGrdCharout()
             parser.AddParsedSubObject(grid)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18046, 21, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18224, 21, True))
             saveButton = BuildBtSave()
             parser.AddParsedSubObject(saveButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
@@ -1124,7 +1124,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        <div class=""TitleDisplay"">" & vbCrLf & "            Chart Out List For Analysis" & vbCrLf & "        "))
             helpdeskLabel = BuildLblHelpdesk()
             parser.AddParsedSubObject(helpdeskLabel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(5712, 21, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(5890, 21, True))
             mainPanel = BuildUpdatePanel1()
             parser.AddParsedSubObject(mainPanel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))

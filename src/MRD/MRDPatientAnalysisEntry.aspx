@@ -18,7 +18,9 @@
     <link href="../CSS/jquery.datetimepicker.css" rel="stylesheet" type="text/css" />
     <script src="../jqueryui/js/jquery.min.js" type="text/javascript"></script>
     <script src="../jqueryui/js/jquery-ui.min.js" type="text/javascript"></script>
-    <script src="../jqueryui/js/jquery.datetimepicker.full.min.js" type="text/javascript"></script>
+    <script src="../jqueryui/js/php-date-formatter.min.js" type="text/javascript"></script>
+    <script src="../jqueryui/js/jquery.mousewheel.min.js" type="text/javascript"></script>
+    <script src="../jqueryui/js/jquery.datetimepicker.min.js" type="text/javascript"></script>
 
     <script type="text/javascript">
         $(document).ready(function () {
