@@ -40,7 +40,6 @@ Public Class PageTests
         For Each link As Match In Regex.Matches(html, "(href|src)=""\.\./[^""]+""")
             Assert.Single(Regex.Matches(html, Regex.Escape(link.Value)).Cast(Of Match)())
         Next
-        ' Every line of the .aspx outside the server controls and the grid stands in the page, in order.
         Dim src As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "src")
         Dim aspx As String = File.ReadAllText(Path.Combine(src, "MRD", "MRDPatientAnalysisEntry.aspx"))
         ' Each slice of the .aspx that the compiled page writes from its string resource is plain text
@@ -51,6 +50,7 @@ Public Class PageTests
             Dim text As String = aspx.Substring(offset, CInt(slice.Groups(2).Value))
             Assert.True(aspx(offset - 1) = ">"c AndAlso aspx(offset + text.Length) = "<"c AndAlso Not Regex.IsMatch(text, "<%|%>|runat=|asp:"), "Resource slice " & slice.Value)
         Next
+        ' Every line of the .aspx outside the server controls and the grid stands in the page, in order.
         aspx = Regex.Replace(aspx, "<asp:GridView.*</asp:GridView>|<ProgressTemplate>.*</ProgressTemplate>|<title>.*</title>", "", RegexOptions.Singleline)
         aspx = Regex.Replace(aspx, "</?asp:[^>]*>|<[^>]*runat=""server""[^>]*>|<%.*?%>|</?ContentTemplate>", ControlChars.Lf)
         Dim position As Integer = 0
