@@ -55,6 +55,8 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
             End If
             Return True
         Catch ex As Exception
+            Dim GenFn As New GenFunction
+            GenFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function
