@@ -145,7 +145,7 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
         End If
         ' The key combines a timestamp with Rnd, so several scripts registered in the same request
         ' get different keys and are not dropped as duplicates.
-        ScriptManager.RegisterClientScriptBlock(DirectCast(Me, Page), Me.[GetType](), DateTime.Now.ToString("yyyyMMddHHmmss") + CType(Rnd(1500), String), Script, True)
+        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") + CType(Rnd(1500), String), Script, True)
     End Sub
 
     Protected Sub grdCharout_PreRender(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCharout.PreRender

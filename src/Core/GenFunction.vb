@@ -20,7 +20,7 @@ Namespace Cylaza.Mediware.CAS.Core
             If (addScriptTag) Then
                 Script = "$(document).ready(function() {   " & Script & "});"
             End If
-            ScriptManager.RegisterClientScriptBlock(page, page.[GetType](), DateTime.Now.ToString("yyyyMMddHHmmss") + CType(Rnd(1500), String), Script, True)
+            ScriptManager.RegisterClientScriptBlock(page, page.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") + CType(Rnd(1500), String), Script, True)
         End Sub
 
         ''' <summary>
