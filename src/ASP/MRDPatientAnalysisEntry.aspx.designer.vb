@@ -13,7 +13,7 @@ Namespace ASP
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
-        Private Shared fileDependencies As Object
+        Private Shared wrappedFileDependencies As Object
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Public Sub New()
@@ -24,7 +24,7 @@ Namespace ASP
                 Dim dependencies(1) As String
                 dependencies(0) = "~/MRD/MRDPatientAnalysisEntry.aspx"
                 dependencies(1) = "~/MRD/MRDPatientAnalysisEntry.aspx.vb"
-                fileDependencies = Me.GetWrappedFileDependencies(dependencies)
+                wrappedFileDependencies = Me.GetWrappedFileDependencies(dependencies)
                 initialized = True
             End If
             Me.Server.ScriptTimeout = 30000000
@@ -1151,7 +1151,7 @@ Namespace ASP
             MyBase.FrameworkInitialize()
             Me.SetStringResourcePointer(stringResource, 0)
             BuildControlTree(Me)
-            Me.AddWrappedFileDependencies(fileDependencies)
+            Me.AddWrappedFileDependencies(wrappedFileDependencies)
             Me.Request.ValidateInput()
         End Sub
 
