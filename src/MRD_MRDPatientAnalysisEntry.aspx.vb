@@ -128,7 +128,7 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
         Dim arrayListDuplicate As New ArrayList
         For Each dr As DataRow In dtDuplicate.Rows
             If hashTableLocal.Contains(dr(columnName)) Then
-                arrayListDuplicate.Add((dr))
+                arrayListDuplicate.Add(dr)
             Else
                 hashTableLocal.Add(dr(columnName), String.Empty)
             End If
