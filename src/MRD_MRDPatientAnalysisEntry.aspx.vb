@@ -75,12 +75,9 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
 
     Public Function fillchartoutlist() As Boolean
         Dim dt As New DataTable
-        Dim dt1 As New DataTable
-        Dim wh As String = ""
         Dim BussLayer As New ChartmovementBLL
         Dim GenFn As New GenFunction
         Dim docode As String = ""
-        Dim PTBLL As New PatientBLL
         Dim FDatev As DateTime
         Dim TDatev As DateTime
         Try
@@ -95,12 +92,12 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
                 RunScript("ShowError('Warning','From date cannot be greater than to date')")
                 Return False
             End If
-            dt1 = BussLayer.GetPatientCharout(FDatev, TDatev, docode)
-            If dt1.Rows.Count > 0 Then
+            dt = BussLayer.GetPatientCharout(FDatev, TDatev, docode)
+            If dt.Rows.Count > 0 Then
                 ' One grid row per patient. For a patient with several chart-out rows, the first
                 ' returned row is the one shown.
-                dt1 = DeleteDuplicateFromDataTable(dt1, "PTNO")
-                grdCharout.DataSource = dt1
+                dt = DeleteDuplicateFromDataTable(dt, "PTNO")
+                grdCharout.DataSource = dt
                 grdCharout.DataBind()
             Else
                 RunScript("ShowError('Warning','No data found')")
@@ -196,7 +193,6 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
                     MRDPatientAnalysisDto.VSC_SLNO = CType(grdCharout.Rows(i).FindControl("hidVscSlno"), HtmlInputHidden).Value.Trim()
                     MRDPatientAnalysisDto.DO_CODE = CType(grdCharout.Rows(i).FindControl("hidDocCode"), HtmlInputHidden).Value.Trim()
                     MRDPatientAnalysisDto.CHC_TYPE = CType(grdCharout.Rows(i).FindControl("hidChcType"), HtmlInputHidden).Value.Trim()
-                    Dim cht_out As String = CType(grdCharout.Rows(i).FindControl("hidCharout"), HtmlInputHidden).Value.Trim()
                     Dim chtOutDate As DateTime
                     ' The chart-out format has no seconds, unlike the "dd/MM/yyyy hh:mm:ss tt"
                     ' format used for the report and consult times.
