@@ -41,11 +41,11 @@ Partial Public Class MRD_MRDPatientAnalysisEntry
 
     Public Function Loaddoctorsearch() As Boolean
         Dim BussLayer As New ChartmovementBLL
-        Dim ds As New DataTable
+        Dim dt As New DataTable
         Try
-            ds = BussLayer.FillDoctor()
-            If ds.Rows.Count > 0 Then
-                ddlSearch.DataSource = ds
+            dt = BussLayer.FillDoctor()
+            If dt.Rows.Count > 0 Then
+                ddlSearch.DataSource = dt
                 ddlSearch.DataTextField = "Doc_Name"
                 ddlSearch.DataValueField = "Do_Code"
                 ddlSearch.DataBind()
